@@ -44,7 +44,7 @@ Public Class FTPSession_smtp
                 AddHandler DirectCast(client, class_Client).anzFolge, AddressOf addText3
                 AddHandler DirectCast(client, class_Client).anzStatistikSMTP, AddressOf addStatistik
                 RaiseEvent anzFolge2(New class_MeineArgs_base2("Client: " & clientIPEnd.Address.ToString & ":" & clientIPEnd.Port.ToString))
-                arrayClient.Add(client.M_client_id, client)
+                arrayClient.Add(client.ID, client)
 
                 Dim ClientThread As New Thread(AddressOf client.ProcessRequest)
                 ClientThread.Start()

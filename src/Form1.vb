@@ -486,6 +486,149 @@ Partial Public Class Form1
         End Using
     End Sub
 
+    ''' <summary>
+    ''' The settings files lie in the user's application data folder.
+    ''' </summary>
+    Public Shared ReadOnly datenOrdner As String = IO.Directory.CreateDirectory(IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData), "email2email")).FullName
+    Public saveGrundDatei As String = IO.Path.Combine(datenOrdner, "grund.ini")
+    Public saveEmailDatei As String = IO.Path.Combine(datenOrdner, "email.ini")
+    Public saveZeitplanDatei As String = IO.Path.Combine(datenOrdner, "zeitplan.ini")
+    Private WithEvents smtpServer As smtp_server
+
+    Private Sub Form1_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+        arrayEmail = New SortedList
+        classZeitplanArgs = New class_zeitplanerArgs
+        radioBox_out1_emailvon = New class_RadioBox(RadioButton13, RadioButton12)
+        For Each box As ComboBox In {wtInput_von, wtInput_bis, wtOutput1_von, wtOutput1_bis, wtOutput2_von, wtOutput2_bis}
+            box.Items.AddRange({"an", "aus"})
+            box.Items.AddRange(class_berechneTime.wochentage)
+        Next
+        For Each box As ComboBox In {zeitInput_von, zeitInput_bis, zeitOutput1_von, zeitOutput1_bis, zeitOutput2_von, zeitOutput2_bis}
+            box.Items.AddRange({"an", "aus"})
+            For i As Integer = 0 To 23
+                box.Items.Add(i.ToString)
+            Next
+        Next
+        For Each box As ComboBox In {zeitInput_von_min, zeitInput_bis_min, zeitOutput1_von_min, zeitOutput1_bis_min, zeitOutput2_von_min, zeitOutput2_bis_min}
+            For i As Integer = 0 To 59
+                box.Items.Add(i.ToString("00"))
+            Next
+            box.SelectedIndex = 0
+        Next
+
+        ladeGrund()
+        classZeitplanArgs.loadWerte()
+        ladeEmailInputInArray()
+        Using email As New class_sendEmail
+            email.ladeEmail()
+        End Using
+        NotifyIcon1.Icon = Me.Icon
+        NotifyIcon1.ContextMenuStrip = ContextMenuStrip1
+    End Sub
+
+    Public Sub saveGrund()
+        If TextBox1.Text.Trim <> "" And TextBox2.Text.Trim <> "" AndAlso Not checkRootPfad() Then Exit Sub
+        Using wr As New class_save_read
+            wr.schreibeIniK_Crypt(saveGrundDatei, String.Join("|", {TextBox10.Text, TextBox4.Text, TextBox5.Text, If(email_crypt_ja.Checked, "ja", "nein"),
+                                                                   TextBox1.Text, TextBox2.Text, CheckBox1.Checked, CheckBox2.Checked}))
+        End Using
+    End Sub
+
+    Private Sub ladeGrund()
+        Dim werte() As String
+        Using r As New class_save_read
+            werte = r.leseIniK_Crypt(saveGrundDatei).Split("|"c)
+        End Using
+        If werte.Length < 8 Then Exit Sub
+        TextBox10.Text = werte(0)
+        TextBox4.Text = werte(1)
+        TextBox5.Text = werte(2)
+        email_crypt_ja.Checked = werte(3) = "ja"
+        email_crypt_nein.Checked = werte(3) <> "ja"
+        TextBox1.Text = werte(4)
+        TextBox2.Text = werte(5)
+        CheckBox1.Checked = werte(6)
+        CheckBox2.Checked = werte(7)
+    End Sub
+
+    Private Sub Button5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button5.Click
+        Using _Dialog = New class_FolderDialog()
+            _Dialog.holePfad(TextBox4)
+        End Using
+    End Sub
+
+    Private Sub Button6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button6.Click
+        Using _Dialog = New class_FolderDialog()
+            _Dialog.holePfad(TextBox5)
+        End Using
+    End Sub
+
+    Private Sub TextBox4_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBox4.TextChanged
+        If Not IO.Directory.Exists(TextBox4.Text.Trim) Then Exit Sub
+        FileSystemWatcher1.Path = TextBox4.Text.Trim
+        FileSystemWatcher1.Filter = "*.mail"
+        FileSystemWatcher1.IncludeSubdirectories = True
+    End Sub
+
+    Private Sub remindanzeigenToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles remindanzeigenToolStripMenuItem.Click
+        Me.Visible = True
+    End Sub
+
+    Private Sub ProgrammBeendenToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ProgrammBeendenToolStripMenuItem.Click
+        NotifyIcon1.Visible = False
+        Application.Exit()
+    End Sub
+
+    Private Function serverLaeuft() As Boolean
+        Return smtpServer IsNot Nothing AndAlso Not smtpServer.IsDisposed
+    End Function
+
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+        If serverLaeuft() Then Exit Sub
+        smtpServer = New smtp_server
+        smtpServer.Show()
+    End Sub
+
+    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
+        If serverLaeuft() Then smtpServer.Close()
+    End Sub
+
+    ''' <summary>
+    ''' With "autom. Start", starts the server once TextBox10's address is one of this machine's, and
+    ''' with "Programm verstecken" hides the window to the tray after that.
+    ''' </summary>
+    Private Sub checkIP_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles checkIP.Tick
+        If Not CheckBox1.Checked OrElse serverLaeuft() Then Exit Sub
+        If Not NetworkInformation.NetworkInterface.GetAllNetworkInterfaces.SelectMany(Function(n) n.GetIPProperties.UnicastAddresses).Any(Function(a) a.Address.ToString = TextBox10.Text.Trim) Then Exit Sub
+        Button1.PerformClick()
+        If CheckBox2.Checked = False Then Exit Sub
+        NotifyIcon1.Visible = True
+        Me.Visible = False
+    End Sub
+
+    ''' <summary>
+    ''' Appends each record that the server raises as one line to the protocol file.
+    ''' </summary>
+    Private Sub smtpServer_anzCounterForm(ByVal e As class_statistikSMTP) Handles smtpServer.anzCounterForm
+        If TextBox5.Text.Trim = "" Then Exit Sub
+        SyncLock Me
+            IO.File.AppendAllText(IO.Path.Combine(TextBox5.Text.Trim, "protokoll.txt"), String.Join(";", {Now, e.aktion, e.emailVon, e.emailAn}) & vbCrLf)
+        End SyncLock
+    End Sub
+
+    Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
+        Using wr As New class_save_read
+            wr.schreibeIniK_Crypt(saveEmailDatei, String.Join("|", {emailserver.Text, emailport.Text, emailanmeldename.Text, emailkennwort.Text, email_an.Text, emailbetreff.Text, emailinhalt.Text}))
+        End Using
+    End Sub
+
+    Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
+        Using email As New class_sendEmail
+            email.schreibe_eMail_wert(email_an.Text, email_an.Text, emailbetreff.Text, emailinhalt.Text)
+            email.email_senden(True)
+        End Using
+    End Sub
+
 #Region "Designer Generated Code: Form1"
 #End Region
 

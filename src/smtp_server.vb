@@ -22,6 +22,23 @@ Partial Public Class smtp_server
         AddHandler Me.Load, AddressOf Form1_Load
     End Sub
 
+    ''' <summary>
+    ''' Listens on the LAN IP from the main window, port 25, and runs the session on serverThread.
+    ''' </summary>
+    Private Sub Form1_Load(ByVal sender As Object, ByVal e As System.EventArgs)
+        tcpListener = New TcpListener(Net.IPAddress.Parse(Form1.TextBox10.Text.Trim), 25)
+        tcpListener.Start()
+        Label4.Text = Form1.TextBox10.Text.Trim
+        Label6.Text = "25"
+        Dim args As New class_uebergabeArgs With {.tcpListener = tcpListener, .serverName = serverName, .arrayEmail = Form1.arrayEmail,
+                                                 .arrayEmailGesperrt = New SortedList, .pfadEmail = Form1.TextBox4.Text.Trim}
+        FTPSession = New FTPSession_smtp(args)
+        AddHandler FTPSession.anzFolge2, AddressOf addText
+        AddHandler FTPSession.anzCounter, AddressOf AddCounter
+        serverThread = New Thread(AddressOf FTPSession.ProcessThread)
+        serverThread.Start()
+    End Sub
+
     Public Sub beendeServer()
         End
     End Sub
