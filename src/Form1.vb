@@ -516,6 +516,11 @@ Partial Public Class Form1
             box.SelectedIndex = 0
         Next
 
+        For Each paar As RadioButton() In {({RadioButton13, RadioButton12}), ({RadioButton1, RadioButton2}), ({RadioButton4, RadioButton3}), ({anhOutput1_ueb_no, anhOutput1_ueb}),
+                                           ({RadioButton15, RadioButton14}), ({RadioButton8, RadioButton7}), ({RadioButton6, RadioButton5}), ({RadioButton10, RadioButton11}), ({RadioButton16, RadioButton9})}
+            eigeneGruppe(paar)
+        Next
+
         ladeGrund()
         classZeitplanArgs.loadWerte()
         ladeEmailInputInArray()
@@ -524,6 +529,21 @@ Partial Public Class Form1
         End Using
         NotifyIcon1.Icon = Me.Icon
         NotifyIcon1.ContextMenuStrip = ContextMenuStrip1
+    End Sub
+
+    ''' <summary>
+    ''' The radio buttons of a schedule group all lie in its group box, where checking one clears
+    ''' all the others: each pair gets a panel of its own, with its first button checked, as
+    ''' loadWerte chooses for an empty field.
+    ''' </summary>
+    Private Sub eigeneGruppe(ByVal paar() As RadioButton)
+        Dim feld As New Panel With {.Bounds = Rectangle.Union(paar(0).Bounds, paar(1).Bounds)}
+        paar(0).Parent.Controls.Add(feld)
+        For Each knopf As RadioButton In paar
+            knopf.Location -= New Size(feld.Location)
+            feld.Controls.Add(knopf)
+        Next
+        paar(0).Checked = True
     End Sub
 
     Public Sub saveGrund()

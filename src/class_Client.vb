@@ -89,6 +89,8 @@ Public Class class_Client
                 ' Each read of up to 256 bytes is handled as a whole. A command split over two
                 ' reads, or two commands in one read, are parsed as one string.
                 empfAnz = clientSocket.Receive(empfangeBytes, SocketFlags.None)
+                ' No bytes means the client has closed the connection.
+                If empfAnz = 0 Then Exit Do
                 If (empfangeEmail) Then
                     'nur email empfangen 
                     Dim finZeile As String = ByteToText(empfangeBytes, empfAnz)

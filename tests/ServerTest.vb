@@ -1,0 +1,72 @@
+Imports System.Net.Sockets
+Imports WindowsApplication1
+
+''' <summary>
+''' Job 3: the SMTP server on 127.0.0.1:25.
+''' </summary>
+Public Class ServerTest
+
+    Private Shared Function PortOffen() As Boolean
+        Try
+            Using client As New TcpClient("127.0.0.1", 25)
+                Return True
+            End Using
+        Catch ex As SocketException
+            Return False
+        End Try
+    End Function
+
+    <Fact>
+    Public Sub Server_speichertMailsDerEingangsadresse_weistAndereAb_protokolliert_undEndet()
+        AlsProgramm(Sub()
+                        Dim f = Programm()
+                        Dim ablage = TempOrdner(), protokoll = TempOrdner()
+                        f.TextBox10.Text = "127.0.0.1"
+                        f.TextBox4.Text = ablage
+                        f.TextBox5.Text = protokoll
+                        f.emailInput.Text = "ein@firma.example"
+                        f.ladeEmailInputInArray()
+                        f.Button1.PerformClick()
+
+                        Dim antworten = Smtp("EHLO test", "MAIL FROM:<ein@firma.example>", "RCPT TO:<postmaster@irgendwo.example>", "DATA",
+                                             "Subject: Hallo" & vbCrLf & vbCrLf & "Text" & vbCrLf & ".", "QUIT")
+                        Assert.Equal({"220", "250", "250", "250", "354", "250", "221"}, antworten.Select(Function(a) a.Substring(0, 3)))
+                        Dim mail = Assert.Single(Directory.GetFiles(Path.Combine(ablage, "postmaster")))
+                        Assert.Matches("^\d{17}\.mail$", Path.GetFileName(mail))
+                        Assert.Contains("Subject: Hallo", File.ReadAllText(mail))
+                        Assert.EndsWith(";start;ein@firma.example;postmaster@irgendwo.example" & vbCrLf, File.ReadAllText(Path.Combine(protokoll, "protokoll.txt")))
+
+                        antworten = Smtp("HELO test", "MAIL FROM:<anderer@firma.example>", "RCPT TO:<postmaster@irgendwo.example>", "QUIT")
+                        Assert.StartsWith("550", antworten(2))
+                        Assert.StartsWith("501", antworten(3))
+                        Assert.Single(Directory.GetFiles(ablage, "*", SearchOption.AllDirectories))
+
+                        Dim server = Application.OpenForms.OfType(Of smtp_server).Single
+                        Assert.Contains("C:250 Sender OK - send RCPT.", server.ListBox1.Items.Cast(Of String))
+                        ServerBeenden(f)
+                        Assert.False(PortOffen())
+                    End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub AutomatischerStart_startetGespeichertenServerUndVersteckt()
+        AlsProgramm(Sub()
+                        Dim f = Programm()
+                        f.TextBox10.Text = "127.0.0.1"
+                        f.TextBox4.Text = TempOrdner()
+                        f.CheckBox1.Checked = True
+                        f.saveGrund()
+                        f = Neustart(f)
+                        Assert.True(f.Visible)
+                        Assert.True(Warte(Function() PortOffen(), 10))
+                        Assert.True(f.Visible)
+                        ServerBeenden(f)
+
+                        f.CheckBox2.Checked = True
+                        Assert.True(Warte(Function() PortOffen() And Not f.Visible, 10))
+                        f.CheckBox1.Checked = False
+                        f.remindanzeigenToolStripMenuItem.PerformClick()
+                        ServerBeenden(f)
+                    End Sub)
+    End Sub
+End Class
