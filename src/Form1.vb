@@ -620,7 +620,7 @@ Partial Public Class Form1
     Private Sub checkIP_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles checkIP.Tick
         If Not CheckBox1.Checked OrElse serverLaeuft() Then Exit Sub
         If Not NetworkInformation.NetworkInterface.GetAllNetworkInterfaces.SelectMany(Function(n) n.GetIPProperties.UnicastAddresses).Any(Function(a) a.Address.ToString = TextBox10.Text.Trim) Then Exit Sub
-        Button1.PerformClick()
+        Button1_Click(Button1, EventArgs.Empty)
         If CheckBox2.Checked = False Then Exit Sub
         NotifyIcon1.Visible = True
         Me.Visible = False

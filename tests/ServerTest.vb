@@ -63,7 +63,9 @@ Public Class ServerTest
                         ServerBeenden(f)
 
                         f.CheckBox2.Checked = True
-                        Assert.True(Warte(Function() PortOffen() And Not f.Visible, 10))
+                        f.Button7.PerformClick()
+                        Assert.False(f.Visible)
+                        Assert.True(Warte(Function() PortOffen(), 10))
                         f.CheckBox1.Checked = False
                         f.remindanzeigenToolStripMenuItem.PerformClick()
                         ServerBeenden(f)
