@@ -348,23 +348,23 @@ Partial Public Class Form1
     End Sub
 
 #Region "Zeitaplaner"
-    Private Sub wtInput_von_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles wtInput_von.TextChanged
+    Private Sub wtInput_von_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles wtInput_von.TextChanged, wtInput_von.SelectedIndexChanged
         setzeANAUS(wtInput_von, wtInput_bis)
     End Sub
 
-    Private Sub wtInput_bis_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles wtInput_bis.TextChanged
+    Private Sub wtInput_bis_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles wtInput_bis.TextChanged, wtInput_bis.SelectedIndexChanged
         setzeANAUS(wtInput_bis, wtInput_von)
     End Sub
 
-    Private Sub zeitInput_von_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles zeitInput_von.TextChanged
+    Private Sub zeitInput_von_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles zeitInput_von.TextChanged, zeitInput_von.SelectedIndexChanged
         setzeANAUS(zeitInput_von, zeitInput_bis)
     End Sub
 
-    Private Sub zeitInput_bis_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles zeitInput_bis.TextChanged
+    Private Sub zeitInput_bis_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles zeitInput_bis.TextChanged, zeitInput_bis.SelectedIndexChanged
         setzeANAUS(zeitInput_bis, zeitInput_von)
     End Sub
 
-    Private Sub wtOutput1_von_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles wtOutput1_von.TextChanged
+    Private Sub wtOutput1_von_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles wtOutput1_von.TextChanged, wtOutput1_von.SelectedIndexChanged
         setzeANAUS(wtOutput1_von, wtOutput1_bis)
         ' Every switch to "an" shows the weekday panel and clears all seven days, so earlier day
         ' choices are lost.
@@ -382,22 +382,22 @@ Partial Public Class Form1
         End If
     End Sub
 
-    Private Sub wtOutput1_bis_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles wtOutput1_bis.TextChanged
+    Private Sub wtOutput1_bis_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles wtOutput1_bis.TextChanged, wtOutput1_bis.SelectedIndexChanged
         setzeANAUS(wtOutput1_bis, wtOutput1_von)
     End Sub
 
-    Private Sub zeitOutput1_von_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles zeitOutput1_von.TextChanged
+    Private Sub zeitOutput1_von_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles zeitOutput1_von.TextChanged, zeitOutput1_von.SelectedIndexChanged
         setzeANAUS(zeitOutput1_von, zeitOutput1_bis)
     End Sub
 
-    Private Sub zeitOutput1_bis_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles zeitOutput1_bis.TextChanged
+    Private Sub zeitOutput1_bis_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles zeitOutput1_bis.TextChanged, zeitOutput1_bis.SelectedIndexChanged
         setzeANAUS(zeitOutput1_bis, zeitOutput1_von)
     End Sub
 
     ''' <summary>
     ''' This handler does the same for output 2 with Panel2 and the cb_*2 boxes.
     ''' </summary>
-    Private Sub wtOutput2_von_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles wtOutput2_von.TextChanged
+    Private Sub wtOutput2_von_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles wtOutput2_von.TextChanged, wtOutput2_von.SelectedIndexChanged
         setzeANAUS(wtOutput2_von, wtOutput2_bis)
         If wtOutput2_von.SelectedItem = "an" Then
             Panel2.Visible = True
@@ -413,15 +413,15 @@ Partial Public Class Form1
         End If
     End Sub
 
-    Private Sub wtOutput2_bis_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles wtOutput2_bis.TextChanged
+    Private Sub wtOutput2_bis_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles wtOutput2_bis.TextChanged, wtOutput2_bis.SelectedIndexChanged
         setzeANAUS(wtOutput2_bis, wtOutput2_von)
     End Sub
 
-    Private Sub zeitOutput2_von_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles zeitOutput2_von.TextChanged
+    Private Sub zeitOutput2_von_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles zeitOutput2_von.TextChanged, zeitOutput2_von.SelectedIndexChanged
         setzeANAUS(zeitOutput2_von, zeitOutput2_bis)
     End Sub
 
-    Private Sub zeitOutput2_bis_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles zeitOutput2_bis.TextChanged
+    Private Sub zeitOutput2_bis_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles zeitOutput2_bis.TextChanged, zeitOutput2_bis.SelectedIndexChanged
         setzeANAUS(zeitOutput2_bis, zeitOutput2_von)
     End Sub
 
@@ -614,13 +614,14 @@ Partial Public Class Form1
     End Sub
 
     ''' <summary>
-    ''' With "autom. Start", starts the server once TextBox10's address is one of this machine's, and
-    ''' with "Programm verstecken" hides the window to the tray after that.
+    ''' With "autom. Start", starts the server once per program start when TextBox10's address is one of
+    ''' this machine's, and with "Programm verstecken" hides the window to the tray after that.
     ''' </summary>
     Private Sub checkIP_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles checkIP.Tick
         If Not CheckBox1.Checked OrElse serverLaeuft() Then Exit Sub
         If Not NetworkInformation.NetworkInterface.GetAllNetworkInterfaces.SelectMany(Function(n) n.GetIPProperties.UnicastAddresses).Any(Function(a) a.Address.ToString = TextBox10.Text.Trim) Then Exit Sub
         Button1_Click(Button1, EventArgs.Empty)
+        checkIP.Stop()
         If CheckBox2.Checked = False Then Exit Sub
         NotifyIcon1.Visible = True
         Me.Visible = False

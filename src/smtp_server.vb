@@ -23,11 +23,18 @@ Partial Public Class smtp_server
     End Sub
 
     ''' <summary>
-    ''' Listens on the LAN IP from the main window, port 25, and runs the session on serverThread.
+    ''' Listens on the LAN IP from the main window, port 25, and runs the session on serverThread;
+    ''' reports a listener that can't be made or started and closes.
     ''' </summary>
     Private Sub Form1_Load(ByVal sender As Object, ByVal e As System.EventArgs)
-        tcpListener = New TcpListener(Net.IPAddress.Parse(Form1.TextBox10.Text.Trim), 25)
-        tcpListener.Start()
+        Try
+            tcpListener = New TcpListener(Net.IPAddress.Parse(Form1.TextBox10.Text.Trim), 25)
+            tcpListener.Start()
+        Catch ex As Exception
+            MsgBox(ex.Message)
+            Me.Close()
+            Exit Sub
+        End Try
         Label4.Text = Form1.TextBox10.Text.Trim
         Label6.Text = "25"
         Dim args As New class_uebergabeArgs With {.tcpListener = tcpListener, .serverName = serverName, .arrayEmail = Form1.arrayEmail,

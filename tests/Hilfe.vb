@@ -25,7 +25,7 @@ Module Hilfe
                                     fehler = ex
                                 End Try
                                 ' A server still running reports its abort in a box on its own thread: answer it too.
-                                Dim server As Boolean = Application.OpenForms.OfType(Of smtp_server).Any
+                                Dim server As Boolean = Application.OpenForms.OfType(Of smtp_server).Any(Function(s) Not s.IsDisposed)
                                 Dim vorher As Integer = Meldungen.Count
                                 For Each f As Form In Application.OpenForms.Cast(Of Form).Where(Function(x) Not x.Modal).ToList
                                     f.Close()

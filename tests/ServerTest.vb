@@ -21,6 +21,10 @@ Public Class ServerTest
         AlsProgramm(Sub()
                         Dim f = Programm()
                         Dim ablage = TempOrdner(), protokoll = TempOrdner()
+                        f.Button1.PerformClick()
+                        Assert.Single(Meldungen)
+                        Assert.False(Application.OpenForms.OfType(Of smtp_server).Any(Function(s) Not s.IsDisposed))
+                        Assert.True(f.Visible)
                         f.TextBox10.Text = "127.0.0.1"
                         f.TextBox4.Text = ablage
                         f.TextBox5.Text = protokoll
@@ -41,7 +45,7 @@ Public Class ServerTest
                         Assert.StartsWith("501", antworten(3))
                         Assert.Single(Directory.GetFiles(ablage, "*", SearchOption.AllDirectories))
 
-                        Dim server = Application.OpenForms.OfType(Of smtp_server).Single
+                        Dim server = Application.OpenForms.OfType(Of smtp_server).Single(Function(s) Not s.IsDisposed)
                         Assert.Contains("C:250 Sender OK - send RCPT.", server.ListBox1.Items.Cast(Of String))
                         ServerBeenden(f)
                         Assert.False(PortOffen())
@@ -49,7 +53,7 @@ Public Class ServerTest
     End Sub
 
     <Fact>
-    Public Sub AutomatischerStart_startetGespeichertenServerUndVersteckt()
+    Public Sub AutomatischerStart_startetGespeichertenServerEinmalUndVersteckt()
         AlsProgramm(Sub()
                         Dim f = Programm()
                         f.TextBox10.Text = "127.0.0.1"
@@ -61,12 +65,13 @@ Public Class ServerTest
                         Assert.True(Warte(Function() PortOffen(), 10))
                         Assert.True(f.Visible)
                         ServerBeenden(f)
+                        Assert.False(Warte(Function() PortOffen(), 10))
 
                         f.CheckBox2.Checked = True
                         f.Button7.PerformClick()
                         Assert.False(f.Visible)
-                        Assert.True(Warte(Function() PortOffen(), 10))
-                        f.CheckBox1.Checked = False
+                        f = Neustart(f)
+                        Assert.True(Warte(Function() PortOffen() And Not f.Visible, 10))
                         f.remindanzeigenToolStripMenuItem.PerformClick()
                         ServerBeenden(f)
                     End Sub)

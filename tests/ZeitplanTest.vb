@@ -70,14 +70,16 @@ Public Class ZeitplanTest
     Public Sub Wochentage_anOhneAusserTage_BereichUeberDasWochenende_aus()
         AlsProgramm(Sub()
                         Dim f = Zeitplan()
-                        f.wtOutput1_von.Text = "an"
+                        f.wtOutput1_von.SelectedIndex = 0
+                        Assert.True(f.Panel1.Visible And f.wtOutput1_bis.Text = "an")
                         Dim ausser = {f.cb_mo, f.cb_di, f.cb_mi, f.cb_do, f.cb_fr, f.cb_sa, f.cb_so}
                         ausser((heute + 1) Mod 7).Checked = True
                         Assert.Equal("GGR", Farben(f))
                         ausser(heute).Checked = True
                         Assert.Equal("GRR", Farben(f))
 
-                        f.wtOutput1_von.Text = class_berechneTime.wochentage((heute + 1) Mod 7)
+                        f.wtOutput1_von.SelectedIndex = 2 + (heute + 1) Mod 7
+                        Assert.False(f.Panel1.Visible)
                         f.wtOutput1_bis.Text = class_berechneTime.wochentage(heute)
                         Assert.Equal("GGR", Farben(f))
                         f.wtOutput1_bis.Text = class_berechneTime.wochentage((heute + 1) Mod 7)
