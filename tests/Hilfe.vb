@@ -115,6 +115,19 @@ Module Hilfe
         Return antworten
     End Function
 
+    ''' <summary>
+    ''' Whether something listens on 127.0.0.1 at this port.
+    ''' </summary>
+    Function Erreichbar(ByVal port As Integer) As Boolean
+        Try
+            Using client As New TcpClient("127.0.0.1", port)
+                Return True
+            End Using
+        Catch ex As SocketException
+            Return False
+        End Try
+    End Function
+
     Function TempOrdner() As String
         Return Directory.CreateDirectory(Path.Combine(Path.GetTempPath, Path.GetRandomFileName)).FullName
     End Function
@@ -137,18 +150,8 @@ Public Class Postfach
         Port = CType(frei.LocalEndpoint, Net.IPEndPoint).Port
         frei.Stop()
         server = Process.Start(New ProcessStartInfo("/usr/bin/python3", $"-m aiosmtpd -n -l 127.0.0.1:{Port} -c aiosmtpd.handlers.Mailbox {Ordner}") With {.UseShellExecute = False})
-        Assert.True(Warte(Function() Erreichbar()), "aiosmtpd startet nicht")
+        Assert.True(Warte(Function() Erreichbar(Port)), "aiosmtpd startet nicht")
     End Sub
-
-    Private Function Erreichbar() As Boolean
-        Try
-            Using c As New Net.Sockets.TcpClient("127.0.0.1", Port)
-                Return True
-            End Using
-        Catch ex As Net.Sockets.SocketException
-            Return False
-        End Try
-    End Function
 
     Public Function Mails() As String()
         Return Directory.GetFiles(Path.Combine(Ordner, "new")).Select(Function(d) File.ReadAllText(d)).ToArray

@@ -1,20 +1,9 @@
-Imports System.Net.Sockets
 Imports WindowsApplication1
 
 ''' <summary>
 ''' Job 3: the SMTP server on 127.0.0.1:25.
 ''' </summary>
 Public Class ServerTest
-
-    Private Shared Function PortOffen() As Boolean
-        Try
-            Using client As New TcpClient("127.0.0.1", 25)
-                Return True
-            End Using
-        Catch ex As SocketException
-            Return False
-        End Try
-    End Function
 
     <Fact>
     Public Sub Server_speichertMailsDerEingangsadresse_weistAndereAb_protokolliert_undEndet()
@@ -48,7 +37,7 @@ Public Class ServerTest
                         Dim server = Application.OpenForms.OfType(Of smtp_server).Single(Function(s) Not s.IsDisposed)
                         Assert.Contains("C:250 Sender OK - send RCPT.", server.ListBox1.Items.Cast(Of String))
                         ServerBeenden(f)
-                        Assert.False(PortOffen())
+                        Assert.False(Erreichbar(25))
                     End Sub)
     End Sub
 
@@ -62,16 +51,16 @@ Public Class ServerTest
                         f.saveGrund()
                         f = Neustart(f)
                         Assert.True(f.Visible)
-                        Assert.True(Warte(Function() PortOffen(), 10))
+                        Assert.True(Warte(Function() Erreichbar(25), 10))
                         Assert.True(f.Visible)
                         ServerBeenden(f)
-                        Assert.False(Warte(Function() PortOffen(), 10))
+                        Assert.False(Warte(Function() Erreichbar(25), 10))
 
                         f.CheckBox2.Checked = True
                         f.Button7.PerformClick()
                         Assert.False(f.Visible)
                         f = Neustart(f)
-                        Assert.True(Warte(Function() PortOffen() And Not f.Visible, 10))
+                        Assert.True(Warte(Function() Erreichbar(25) And Not f.Visible, 10))
                         f.remindanzeigenToolStripMenuItem.PerformClick()
                         ServerBeenden(f)
                     End Sub)
