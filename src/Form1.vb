@@ -605,6 +605,7 @@ Partial Public Class Form1
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         If serverLaeuft() Then Exit Sub
+        checkIP.Stop()
         smtpServer = New smtp_server
         smtpServer.Show()
     End Sub
@@ -614,14 +615,14 @@ Partial Public Class Form1
     End Sub
 
     ''' <summary>
-    ''' With "autom. Start", starts the server once per program start when TextBox10's address is one of
-    ''' this machine's, and with "Programm verstecken" hides the window to the tray after that.
+    ''' With "autom. Start", starts the server when TextBox10's address is one of this machine's, and with
+    ''' "Programm verstecken" hides the window to the tray after that. Any start of the server, by hand or
+    ''' from here, ends this wait for the rest of the program start (Button1_Click stops the timer).
     ''' </summary>
     Private Sub checkIP_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles checkIP.Tick
         If Not CheckBox1.Checked OrElse serverLaeuft() Then Exit Sub
         If Not NetworkInformation.NetworkInterface.GetAllNetworkInterfaces.SelectMany(Function(n) n.GetIPProperties.UnicastAddresses).Any(Function(a) a.Address.ToString = TextBox10.Text.Trim) Then Exit Sub
         Button1_Click(Button1, EventArgs.Empty)
-        checkIP.Stop()
         If CheckBox2.Checked = False Then Exit Sub
         NotifyIcon1.Visible = True
         Me.Visible = False

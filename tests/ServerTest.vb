@@ -20,6 +20,7 @@ Public Class ServerTest
                         f.emailInput.Text = "ein@firma.example"
                         f.ladeEmailInputInArray()
                         f.Button1.PerformClick()
+                        f.CheckBox1.Checked = True
 
                         Dim antworten = Smtp("EHLO test", "MAIL FROM:<ein@firma.example>", "RCPT TO:<postmaster@irgendwo.example>", "DATA",
                                              "Subject: Hallo" & vbCrLf & vbCrLf & "Text" & vbCrLf & ".", "QUIT")
@@ -37,7 +38,7 @@ Public Class ServerTest
                         Dim server = Application.OpenForms.OfType(Of smtp_server).Single(Function(s) Not s.IsDisposed)
                         Assert.Contains("C:250 Sender OK - send RCPT.", server.ListBox1.Items.Cast(Of String))
                         ServerBeenden(f)
-                        Assert.False(Erreichbar(25))
+                        Assert.False(Warte(Function() Erreichbar(25), 10))
                     End Sub)
     End Sub
 
