@@ -94,7 +94,7 @@ Module Hilfe
 
     ''' <summary>
     ''' Speaks SMTP with the program's server on 127.0.0.1:25, one command at a time, while this
-    ''' thread keeps pumping messages; returns the greeting and each reply.
+    ''' thread keeps pumping messages; returns the greeting and each reply. The last command is QUIT.
     ''' </summary>
     Function Smtp(ByVal ParamArray befehle() As String) As List(Of String)
         Dim antworten As New List(Of String)
@@ -108,6 +108,9 @@ Module Hilfe
                                                    strom.Write(daten, 0, daten.Length)
                                                    antworten.Add(leser.ReadLine)
                                                Next
+                                               ' The server closes the connection only after its answer to QUIT has been
+                                               ' sent and shown in its list box: a Beenden can't break into that.
+                                               leser.ReadToEnd()
                                            End Using
                                        End Sub)
         Assert.True(Warte(Function() gespraech.IsCompleted), "SMTP-Gespräch hängt")
