@@ -21,7 +21,7 @@ Public Class class_berechneTime
     ''' active, sends it on to each active output with that output's choices.
     ''' </summary>
     Public Sub New(ByVal pfad As String)
-        Dim mail As String = File.ReadAllText(pfad)
+        Dim mail As String = leseMail(pfad)
         If Form1.email_crypt_ja.Checked Then
             Using schreib As New class_save_read
                 schreib.schreibeIniK_Crypt(pfad, mail)
@@ -82,6 +82,21 @@ Public Class class_berechneTime
             senden.email_senden(False)
         End Using
     End Sub
+
+    ''' <summary>
+    ''' The watcher reports a mail when the server creates its file. Until the server has written and
+    ''' closed it, the file can't be opened (File.Create shares it with nobody), so reading waits for that.
+    ''' </summary>
+    Private Shared Function leseMail(ByVal pfad As String) As String
+        Dim bis As DateTime = Now.AddSeconds(10)
+        Do
+            Try
+                Return File.ReadAllText(pfad)
+            Catch ex As IOException When Now < bis AndAlso File.Exists(pfad)
+                Threading.Thread.Sleep(50)
+            End Try
+        Loop
+    End Function
 
     ''' <summary>
     ''' The body field holds the text itself, or the path of a file that "laden" put there.

@@ -89,7 +89,14 @@ Public Class WeiterleitungTest
                             Assert.Empty(post.Mails)
 
                             f.wtInput_von.Text = "an"
-                            File.WriteAllText(Path.Combine(ablage, "3.mail"), Mail("ein@firma.example"))
+                            ' Written as the server writes it: from another thread, which holds the new file for a while.
+                            Threading.Tasks.Task.Run(Sub()
+                                                         Using datei = File.Create(Path.Combine(ablage, "3.mail"))
+                                                             Threading.Thread.Sleep(500)
+                                                             Dim daten = Text.Encoding.ASCII.GetBytes(Mail("ein@firma.example"))
+                                                             datei.Write(daten, 0, daten.Length)
+                                                         End Using
+                                                     End Sub)
                             Assert.True(Warte(Function() post.Mails.Length = 1))
                         End Using
                     End Sub)
