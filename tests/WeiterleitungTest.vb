@@ -36,6 +36,8 @@ Public Class WeiterleitungTest
         AlsProgramm(Sub()
                         Using post As New Postfach
                             Dim ablage = TempOrdner()
+                            ' Mono's watcher (inotify) misses a file made at once in a new subfolder, so the recipient's is there.
+                            Directory.CreateDirectory(Path.Combine(ablage, "postmaster"))
                             Dim vorlage = Path.Combine(TempOrdner(), "text.txt")
                             File.WriteAllText(vorlage, "Text aus Datei")
                             Dim f = Eingerichtet(post, ablage)
