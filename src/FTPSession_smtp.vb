@@ -26,7 +26,8 @@ Public Class FTPSession_smtp
 
     End Sub
     ''' <summary>
-    ''' Accepts connections until an exception occurs and gives each client its own thread.
+    ''' Accepts connections until the listener is stopped or the thread aborted, and gives each
+    ''' client its own thread. A socket error of one connection ends only that connection.
     ''' </summary>
     Public Sub ProcessThread()
 
@@ -53,7 +54,7 @@ Public Class FTPSession_smtp
             Catch e As Exception
                 MsgBox(e.Message)
                 RaiseEvent anzFolge2(New class_MeineArgs_base2(e.StackTrace.ToString))
-                run = False
+                run = TypeOf e Is SocketException AndAlso DirectCast(e, SocketException).SocketErrorCode <> SocketError.Interrupted
             End Try
         End While
     End Sub

@@ -96,17 +96,16 @@ Public Class class_Client
                     Dim finZeile As String = ByteToText(empfangeBytes, empfAnz)
                     Try
                         emailInhalt &= finZeile
-                        If (finZeile.Length >= 4) Then
-                            ' The message ends only when a received chunk ends in LF, ".", CR, LF,
-                            ' the <CRLF>.<CRLF> terminator. The terminator stays in emailInhalt
-                            ' and is saved with the message. A chunk shorter than four characters
-                            ' is appended but never ends the message.
-                            If ((finZeile.Substring(finZeile.Length - 4, 1) = vbLf) And _
-                               (finZeile.Substring(finZeile.Length - 3, 1) = ".") And _
-                               (finZeile.Substring(finZeile.Length - 2, 1) = vbCr) And _
-                               (finZeile.Substring(finZeile.Length - 1, 1) = vbLf)) Then
-                                ' loginName was last set by the most recent MAIL or RCPT command,
-                                ' so the folder is named after that address's local part.
+                        If (emailInhalt.Length >= 4) Then
+                            ' The message ends when what has been received so far ends in LF, ".",
+                            ' CR, LF, the <CRLF>.<CRLF> terminator, however the reads split it. The
+                            ' terminator stays in emailInhalt and is saved with the message.
+                            If ((emailInhalt.Substring(emailInhalt.Length - 4, 1) = vbLf) And _
+                               (emailInhalt.Substring(emailInhalt.Length - 3, 1) = ".") And _
+                               (emailInhalt.Substring(emailInhalt.Length - 2, 1) = vbCr) And _
+                               (emailInhalt.Substring(emailInhalt.Length - 1, 1) = vbLf)) Then
+                                ' loginName was last set by the accepted RCPT that DATA needs,
+                                ' so the folder is named after the recipient's local part.
                                 ' GetFullPath resolves "..", so a name that leads outside pfadMail
                                 ' fails the prefix test, gets 550, and nothing is saved.
                                 Dim basisPfad As String = Path.GetFullPath(pfadMail + "\")
@@ -115,10 +114,8 @@ Public Class class_Client
                                     showMessage("550 No such user.")
                                     empfangeEmail = False
                                 Else
-                                    ' The 250 reply goes out before the folders and file are
-                                    ' written, so an error while saving reaches only the local
-                                    ' message box, not the client.
-                                    showMessage("250 OK.")
+                                    ' The 250 reply goes out after the folders and file are
+                                    ' written; an error while saving is answered with 451 below.
                                     Dim pfadEmail As String = pfadMail + "\"
                                     Dim dirPfadEmail As New DirectoryInfo(pfadEmail)
                                     If (dirPfadEmail.Exists = False) Then
@@ -145,11 +142,14 @@ Public Class class_Client
                                     Using schreibEmail As New class_save_read
                                         schreibEmail.schreibeIniK(dateiEmail, emailInhalt)
                                     End Using
+                                    showMessage("250 OK.")
                                     empfangeEmail = False
                                 End If
                             End If
                         End If
                     Catch ex As Exception
+                        showMessage("451 Requested action aborted: error in processing.")
+                        empfangeEmail = False
                         MsgBox("fehler0 " & ex.StackTrace.ToString)
 
                     End Try
@@ -223,7 +223,7 @@ Public Class class_Client
         Dim tmpcmd() As String = cmd.ToLower.Trim.Split(" ")
         aktion = (tmpcmd(0)).ToLower.Trim
         If (aktion.Equals("ehlo")) Then
-            Dim ausgabe As String = "250 EHLO " & tmpcmd(1) & "."
+            Dim ausgabe As String = "250 EHLO" & If(tmpcmd.Length > 1, " " & tmpcmd(1), "") & "."
             showMessage(ausgabe)
         ElseIf (aktion.Equals("helo")) Then
             Try
@@ -239,6 +239,8 @@ Public Class class_Client
                 showMessage("501 11Syntax error in parameters or arguments.")
             End Try
         ElseIf (aktion.ToLower.Equals("mail")) Then
+            ' MAIL starts a new mail, which has no recipient yet.
+            rcptto = Nothing
             Try
                 cmd = cmd.Trim
                 Dim start, ende As Integer
@@ -269,7 +271,7 @@ Public Class class_Client
                     showMessage("501 22Syntax error in parameters or arguments.")
                     mailfrom = Nothing
                 ElseIf arrayEmailGesperrt.Contains(loginName.Trim & "@" & loginHost.Trim) Then
-                    showMessage("251 User not local; will forward to test@ixriro.de.")
+                    showMessage("550 No such user.")
                     mailfrom = Nothing
                 Else
                     If arrayEmail.Contains(loginName.Trim & "@" & loginHost.Trim) = False Then
@@ -310,13 +312,13 @@ Public Class class_Client
                 ' arrayEmail.
                 If (mailfrom = Nothing) Then
                     showMessage("501 please first 'MAIL FROM:<name@host.de>'.")
-                    showMessage("werte " + mailfrom + "--" + cmd.ToLower.Trim.IndexOf("rcpt to:").ToString)
+                    RaiseEvent anzFolge(New class_MeineArgs_base("werte " + mailfrom + "--" + cmd.ToLower.Trim.IndexOf("rcpt to:").ToString))
                     rcptto = Nothing
                 ElseIf (cmd.ToLower.Trim.IndexOf("rcpt to:") <> 0) Then
                     showMessage("501 33Syntax error in parameters or arguments." + cmd.ToString)
                     rcptto = Nothing
                 ElseIf arrayEmailGesperrt.Contains(loginName.Trim & "@" & loginHost.Trim) Then
-                    showMessage("251 User not local; will forward to test@ixriro.de.")
+                    showMessage("550 No such user.")
                     rcptto = Nothing
                 Else
                     rcptto = loginName.Trim & "@" & loginHost.Trim
@@ -341,6 +343,8 @@ Public Class class_Client
             showMessage("501 Syntax error in parameters or arguments3." + cmd.ToString)
         ElseIf (aktion.Equals("rset")) Then
             showMessage("250 Command processed OK.")
+        ElseIf (aktion.Equals("data") And rcptto = Nothing) Then
+            showMessage("503 please first 'RCPT TO:<name@host.de>'.")
         ElseIf (aktion.Equals("data")) Then
             ' From here on, received data is appended to the message and not parsed as commands
             ' until the terminator arrives.

@@ -41,7 +41,7 @@ Public Class class_save_read
             fs.Write(info, 0, info.Length)
             fs.Dispose()
         Catch ex As Exception
-
+            Throw
         End Try
     End Sub
     Public Function leseIniKomplett(ByVal nameIni As String)
@@ -126,12 +126,13 @@ Public Class class_save_read
         '*************************************************
         '* Create the MD5 object used to hash our data
         '*************************************************
-        Dim md5 As New System.Security.Cryptography.MD5CryptoServiceProvider
+        Using md5 As New System.Security.Cryptography.MD5CryptoServiceProvider
 
-        '********************
-        '* Hash the input
-        '********************
-        tmpHash = md5.ComputeHash(tmpSource)
+            '********************
+            '* Hash the input
+            '********************
+            tmpHash = md5.ComputeHash(tmpSource)
+        End Using
 
         '*************************************************************
         '* Convert the hashed bytes into a Hex String

@@ -97,7 +97,7 @@ Public Class class_sendEmail
                     End If
 
                 Catch ex As Exception
-                    MsgBox("f1 " & ex.StackTrace.ToString)
+                    MsgBox("f1 " & ex.Message & vbCrLf & ex.StackTrace.ToString)
                 End Try
             End Using
         End If
@@ -206,6 +206,7 @@ Public Class class_sendEmail
     Protected Overridable Overloads Sub Dispose(ByVal disposing As Boolean)
         If Not Me.disposed Then
             If disposing Then
+                If oSMTP IsNot Nothing Then oSMTP.Dispose()
 
             End If
         End If

@@ -95,18 +95,20 @@ Module Hilfe
     ''' <summary>
     ''' Speaks SMTP with the program's server on 127.0.0.1:25, one command at a time, while this
     ''' thread keeps pumping messages; returns the greeting and each reply. The last command is QUIT.
+    ''' A command that ends in a line break is a piece of a message: sent as it is, with no reply.
     ''' </summary>
     Function Smtp(ByVal ParamArray befehle() As String) As List(Of String)
         Dim antworten As New List(Of String)
         Dim gespraech = Tasks.Task.Run(Sub()
-                                           Using client As New TcpClient("127.0.0.1", 25)
+                                           Using client As New TcpClient("127.0.0.1", 25) With {.ReceiveTimeout = 20000}
                                                Dim strom = client.GetStream
                                                Dim leser As New StreamReader(strom)
                                                antworten.Add(leser.ReadLine)
                                                For Each befehl As String In befehle
-                                                   Dim daten = Text.Encoding.ASCII.GetBytes(befehl & vbCrLf)
+                                                   Dim stueck As Boolean = befehl.EndsWith(vbLf)
+                                                   Dim daten = Text.Encoding.ASCII.GetBytes(If(stueck, befehl, befehl & vbCrLf))
                                                    strom.Write(daten, 0, daten.Length)
-                                                   antworten.Add(leser.ReadLine)
+                                                   If stueck Then Thread.Sleep(300) Else antworten.Add(leser.ReadLine)
                                                Next
                                                ' The server closes the connection only after its answer to QUIT has been
                                                ' sent and shown in its list box: a Beenden can't break into that.

@@ -33,12 +33,54 @@ Public Class ServerTest
                         antworten = Smtp("HELO test", "MAIL FROM:<anderer@firma.example>", "RCPT TO:<postmaster@irgendwo.example>", "QUIT")
                         Assert.StartsWith("550", antworten(2))
                         Assert.StartsWith("501", antworten(3))
+                        Assert.StartsWith("221", antworten(4))
                         Assert.Single(Directory.GetFiles(ablage, "*", SearchOption.AllDirectories))
 
                         Dim server = Application.OpenForms.OfType(Of smtp_server).Single(Function(s) Not s.IsDisposed)
                         Assert.Contains("C:250 Sender OK - send RCPT.", server.ListBox1.Items.Cast(Of String))
                         ServerBeenden(f)
                         Assert.False(Warte(Function() Erreichbar(25), 10))
+                    End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Sitzung_EhloOhneHost_DataOhneEmpfaenger_geteiltesEnde_Ablagefehler_abgebrocheneVerbindungen()
+        AlsProgramm(Sub()
+                        Dim f = Programm()
+                        Dim ablage = TempOrdner()
+                        f.TextBox10.Text = "127.0.0.1"
+                        f.TextBox4.Text = ablage
+                        f.emailInput.Text = "ein@firma.example"
+                        f.ladeEmailInputInArray()
+                        f.Button1.PerformClick()
+                        Dim server = Application.OpenForms.OfType(Of smtp_server).Single(Function(s) Not s.IsDisposed)
+
+                        Dim antworten = Smtp("EHLO", "MAIL FROM:<ein@firma.example>", "DATA", "RCPT TO:<a@irgendwo.example>",
+                                             "MAIL FROM:<ein@firma.example>", "DATA", "QUIT")
+                        Assert.Equal({"220", "250", "250", "503", "250", "250", "503", "221"}, antworten.Select(Function(a) a.Substring(0, 3)))
+                        Assert.Empty(Directory.GetFileSystemEntries(ablage))
+
+                        ' The end of the message comes in a read of its own.
+                        antworten = Smtp("HELO test", "MAIL FROM:<ein@firma.example>", "RCPT TO:<a@irgendwo.example>", "DATA",
+                                         "Subject: geteilt" & vbCrLf & vbCrLf & "Text" & vbCrLf, ".", "QUIT")
+                        Assert.Equal("250 OK.", antworten(5))
+                        Assert.Contains("Subject: geteilt", File.ReadAllText(Directory.GetFiles(Path.Combine(ablage, "a")).Single))
+
+                        ' The recipient's folder can't be made where a file has its name.
+                        File.WriteAllText(Path.Combine(ablage, "b"), "")
+                        antworten = Smtp("HELO test", "MAIL FROM:<ein@firma.example>", "RCPT TO:<b@irgendwo.example>", "DATA", "Text" & vbCrLf & ".", "QUIT")
+                        Assert.Equal({"451", "221"}, antworten.Skip(5).Select(Function(a) a.Substring(0, 3)))
+
+                        ' One client leaves without QUIT; another resets its connection while the server, held by
+                        ' its log that this thread serves, hasn't taken it yet.
+                        Dim erster As New Net.Sockets.TcpClient("127.0.0.1", 25)
+                        Dim zweiter As New Net.Sockets.TcpClient("127.0.0.1", 25) With {.LingerState = New Net.Sockets.LingerOption(True, 0)}
+                        zweiter.Close()
+                        Threading.Thread.Sleep(500)
+                        erster.Close()
+                        Assert.Equal("221", Smtp("QUIT")(1).Substring(0, 3))
+                        Assert.DoesNotContain("ftpCmd ", server.ListBox1.Items.Cast(Of String))
+                        ServerBeenden(f)
                     End Sub)
     End Sub
 
