@@ -1,7 +1,7 @@
 Imports WindowsApplication1
 
 ''' <summary>
-''' Job 3: the SMTP server on 127.0.0.1:25.
+''' The SMTP server on 127.0.0.1:25.
 ''' </summary>
 Public Class ServerTest
 

@@ -1,7 +1,7 @@
 Imports WindowsApplication1
 
 ''' <summary>
-''' Job 6: the outgoing SMTP settings, saved, loaded and tried with TEST.
+''' The outgoing SMTP settings, saved, loaded and tried with TEST.
 ''' </summary>
 Public Class SmtpEinstellungenTest
 

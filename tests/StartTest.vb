@@ -2,7 +2,7 @@ Imports System.Reflection
 Imports WindowsApplication1
 
 ''' <summary>
-''' Jobs 1 and 2: the start, and the base settings of the start tab with the tray.
+''' The start, and the base settings of the start tab with the tray.
 ''' </summary>
 Public Class StartTest
 

@@ -1,7 +1,7 @@
 Imports WindowsApplication1
 
 ''' <summary>
-''' Job 5: stored mails go on to the active outputs through the outgoing SMTP server's stand-in.
+''' Stored mails go on to the active outputs through the outgoing SMTP server's stand-in.
 ''' </summary>
 Public Class WeiterleitungTest
 

@@ -1,7 +1,7 @@
 Imports WindowsApplication1
 
 ''' <summary>
-''' Job 4: the Zeitplaner, and the rules by which class_berechneTime decides what is active now.
+''' The Zeitplaner, and the rules by which class_berechneTime decides what is active now.
 ''' </summary>
 Public Class ZeitplanTest
 
