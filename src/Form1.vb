@@ -338,12 +338,12 @@ Partial Public Class Form1
     ''' on/off. Other values such as times are left alone. The partner's own TextChanged handler
     ''' copies the value back, and this stops because the first box already holds it.
     ''' </summary>
-    Private Sub setzeANAUS(ByVal obj1I As ComboBox, ByVal obj12 As ComboBox)
-        If obj1I.SelectedItem = "aus" Then
-            obj12.SelectedItem = "aus"
+    Private Sub setzeANAUS(ByVal boxI As ComboBox, ByVal partnerI As ComboBox)
+        If boxI.SelectedItem = "aus" Then
+            partnerI.SelectedItem = "aus"
         End If
-        If obj1I.SelectedItem = "an" Then
-            obj12.SelectedItem = "an"
+        If boxI.SelectedItem = "an" Then
+            partnerI.SelectedItem = "an"
         End If
     End Sub
 

@@ -158,7 +158,7 @@ Public Class class_Client
                     cmdstr = System.Text.Encoding.ASCII.GetString(empfangeBytes, 0, empfAnz)
                     RaiseEvent anzFolge(New class_MeineArgs_base("ftpCmd " & cmdstr))
                     'verarbeite den Befehl aus cmdstr
-                    ftpCommand(cmdstr)
+                    smtpCommand(cmdstr)
                 End If
 
 
@@ -214,7 +214,7 @@ Public Class class_Client
     End Function
 
 
-    Private Sub ftpCommand(ByVal cmd As String)
+    Private Sub smtpCommand(ByVal cmd As String)
         Dim aktion As String = Nothing
         If (cmd = Nothing) Then
             cmd = ""

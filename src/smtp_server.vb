@@ -19,14 +19,14 @@ Partial Public Class smtp_server
 
     Public Sub New()
         InitializeComponent()
-        AddHandler Me.Load, AddressOf Form1_Load
+        AddHandler Me.Load, AddressOf smtp_server_Load
     End Sub
 
     ''' <summary>
     ''' Listens on the LAN IP from the main window, port 25, and runs the session on serverThread;
     ''' reports a listener that can't be made or started and closes.
     ''' </summary>
-    Private Sub Form1_Load(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub smtp_server_Load(ByVal sender As Object, ByVal e As System.EventArgs)
         Try
             tcpListener = New TcpListener(Net.IPAddress.Parse(Form1.TextBox10.Text.Trim), 25)
             tcpListener.Start()
@@ -50,7 +50,7 @@ Partial Public Class smtp_server
         End
     End Sub
 
-    Private Sub Form1_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub smtp_server_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ListBox1.Items.Add("SMTP Server is OFF")
         Try
 
