@@ -35,10 +35,9 @@ Public Class FTPSession_smtp
             Try
                 clientSocket = tcpListener.AcceptSocket()
                 Dim client As class_Client
-                ' The new client's number is the count of clients added so far.
-                Dim puff As Integer = arrayClient.Count
                 Dim clientIPEnd As System.Net.IPEndPoint = CType(clientSocket.RemoteEndPoint, System.Net.IPEndPoint)
-                client = New class_Client(puff, clientSocket, clientIPEnd.Address.ToString, clientIPEnd.Port, _args)
+                ' The new client's number is the count of clients added so far.
+                client = New class_Client(arrayClient.Count, clientSocket, clientIPEnd.Address.ToString, clientIPEnd.Port, _args)
 
                 ' Handlers are attached before the client thread starts, so none of its messages
                 ' are lost.

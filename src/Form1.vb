@@ -84,8 +84,7 @@ Partial Public Class Form1
         ' settings.
         classZeitplanArgs.saveWerte()
         ListBox1.Items.Clear()
-        Dim cO As New Object
-        cO = checkOn()
+        Dim cO As Object = checkOn()
         auswertungCheck(cO)
         auswertungFarbe(cO)
     End Sub
@@ -194,14 +193,12 @@ Partial Public Class Form1
     End Function
 
     Private Function checkOn() As Object
-        Dim cO As New Object
         Using berechnung As New class_berechneTime
             berechnung.getAktuelleWoche()
             berechnung.getAktuelleWoche1()
             berechnung.getAktuelleWoche2()
-            cO = berechnung.checkOn()
+            Return berechnung.checkOn()
         End Using
-        Return cO
     End Function
 
     Private Sub auswertungCheck(ByVal cOI As class_checkAktion)
@@ -430,9 +427,7 @@ Partial Public Class Form1
 
 
     Private Sub timer_checkAktiv_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles timer_checkAktiv.Tick
-        Dim cO As New Object
-        cO = checkOn()
-        auswertungFarbe(cO)
+        auswertungFarbe(checkOn())
         ' Each tick adds its time to ListBox1, so the list grows until Button8 clears it.
         ListBox1.Items.Add(Now.ToString)
     End Sub

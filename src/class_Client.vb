@@ -57,9 +57,7 @@ Public Class class_Client
     ''' with "C:". A failure opens a message box, which blocks this thread until it is closed.
     ''' </summary>
     Public Sub showMessage(ByVal Msg As String)
-        Dim th As Thread
         Try
-            th = Thread.CurrentThread
             Dim Data As Byte() = System.Text.Encoding.Default.GetBytes(Msg & vbCrLf)
             clientSocket.Send(Data, 0, Data.Length, SocketFlags.None)
             RaiseEvent anzFolge(New class_MeineArgs_base("C:" & Msg))
@@ -70,16 +68,11 @@ Public Class class_Client
 
     Public Sub ProcessRequest()
         Dim empfAnz As Integer
-        Dim cmdstr, responseStr As String
+        Dim cmdstr As String
         Dim empfangeBytes(255) As Byte
-        Dim BefehlWort As String = Nothing
         cmdstr = Nothing
-        Dim welcome As String
 
-        Dim datum As String = Date.Now.ToShortDateString + " " + Date.Now.ToLongTimeString
-
-        welcome = "220 localhost ESMTP server ready."
-        showMessage(welcome)
+        showMessage("220 localhost ESMTP server ready.")
 
         cmdstr = ""
         ' Only a command read outside data mode can end the loop, because cmdstr is not updated
@@ -364,11 +357,9 @@ Public Class class_Client
 
     Public Sub showData(ByVal Msg As String)
         Dim th As Thread
-        Dim ipAdresse As IPAddress
         Dim ip As IPEndPoint
 
-        ipAdresse = IPAddress.Parse("127.0.0.1")
-        ip = New IPEndPoint(ipAdresse, Integer.Parse(dataPort))
+        ip = New IPEndPoint(IPAddress.Parse("127.0.0.1"), Integer.Parse(dataPort))
         Try
             th = Thread.CurrentThread
             Dim Data As Byte() = System.Text.Encoding.Default.GetBytes(Msg)

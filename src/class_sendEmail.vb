@@ -68,7 +68,6 @@ Public Class class_sendEmail
                     End With
                     Dim data As Byte()
                     Dim ms As MemoryStream = Nothing
-                    Dim jetzt As DateTime = Now
 
                     Dim dateiName As String
                     If test = False And emailinhalt <> "" Then
