@@ -41,8 +41,8 @@ Public Class FTPSession_smtp
 
                 ' Handlers are attached before the client thread starts, so none of its messages
                 ' are lost.
-                AddHandler DirectCast(client, class_Client).anzFolge, AddressOf addText3
-                AddHandler DirectCast(client, class_Client).anzStatistikSMTP, AddressOf addStatistik
+                AddHandler client.anzFolge, AddressOf addText3
+                AddHandler client.anzStatistikSMTP, AddressOf addStatistik
                 RaiseEvent anzFolge2(New class_MeineArgs_base2("Client: " & clientIPEnd.Address.ToString & ":" & clientIPEnd.Port.ToString))
                 arrayClient.Add(client.ID, client)
 
@@ -52,7 +52,7 @@ Public Class FTPSession_smtp
 
             Catch e As Exception
                 MsgBox(e.Message)
-                RaiseEvent anzFolge2(New class_MeineArgs_base2(e.StackTrace.ToString))
+                RaiseEvent anzFolge2(New class_MeineArgs_base2(e.StackTrace))
                 run = TypeOf e Is SocketException AndAlso DirectCast(e, SocketException).SocketErrorCode <> SocketError.Interrupted
             End Try
         End While

@@ -458,7 +458,7 @@ Partial Public Class Form1
         If ET = "" Or Root = "" Then Return False
         ' The ET path must contain the Root path somewhere as a case-sensitive substring; a prefix
         ' is not required. Empty fields return False without a message.
-        If ET.ToString.IndexOf(Root) = -1 Then
+        If ET.IndexOf(Root) = -1 Then
             Using _dialog As New class_message_dialog()
                 _dialog.achtung("Bitte prüfen Sie folgende Pfadeingaben," & vbNewLine & "Pfad des Email_sendDatei und Pfad Root.")
             End Using

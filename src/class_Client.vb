@@ -62,7 +62,7 @@ Public Class class_Client
             clientSocket.Send(Data, 0, Data.Length, SocketFlags.None)
             RaiseEvent anzFolge(New class_MeineArgs_base("C:" & Msg))
         Catch ex As Exception
-            MsgBox("shoeMess " & ex.StackTrace.ToString)
+            MsgBox("shoeMess " & ex.StackTrace)
         End Try
     End Sub
 
@@ -143,7 +143,7 @@ Public Class class_Client
                     Catch ex As Exception
                         showMessage("451 Requested action aborted: error in processing.")
                         empfangeEmail = False
-                        MsgBox("fehler0 " & ex.StackTrace.ToString)
+                        MsgBox("fehler0 " & ex.StackTrace)
 
                     End Try
                 Else
@@ -158,7 +158,7 @@ Public Class class_Client
             Catch ex As Exception
                 ' After an error the loop goes on with the next read. The message boxes block this
                 ' thread until they are closed.
-                MsgBox("fehler1 " & ex.StackTrace.ToString)
+                MsgBox("fehler1 " & ex.StackTrace)
                 MsgBox("mail " & emailInhalt)
             End Try
         Loop
@@ -212,7 +212,7 @@ Public Class class_Client
         If (cmd = Nothing) Then
             cmd = ""
         End If
-        RaiseEvent anzFolge(New class_MeineArgs_base("vomClient:" & cmd.ToString))
+        RaiseEvent anzFolge(New class_MeineArgs_base("vomClient:" & cmd))
         Dim tmpcmd() As String = cmd.ToLower.Trim.Split(" ")
         aktion = (tmpcmd(0)).ToLower.Trim
         If (aktion.Equals("ehlo")) Then
@@ -308,7 +308,7 @@ Public Class class_Client
                     RaiseEvent anzFolge(New class_MeineArgs_base("werte " + mailfrom + "--" + cmd.ToLower.Trim.IndexOf("rcpt to:").ToString))
                     rcptto = Nothing
                 ElseIf (cmd.ToLower.Trim.IndexOf("rcpt to:") <> 0) Then
-                    showMessage("501 33Syntax error in parameters or arguments." + cmd.ToString)
+                    showMessage("501 33Syntax error in parameters or arguments." + cmd)
                     rcptto = Nothing
                 ElseIf arrayEmailGesperrt.Contains(loginName.Trim & "@" & loginHost.Trim) Then
                     showMessage("550 No such user.")
@@ -333,7 +333,7 @@ Public Class class_Client
             showMessage("221 Goodbye.")
             clientSocket.Close()
         ElseIf (loginName = Nothing) Then
-            showMessage("501 Syntax error in parameters or arguments3." + cmd.ToString)
+            showMessage("501 Syntax error in parameters or arguments3." + cmd)
         ElseIf (aktion.Equals("rset")) Then
             showMessage("250 Command processed OK.")
         ElseIf (aktion.Equals("data") And rcptto = Nothing) Then
@@ -343,7 +343,7 @@ Public Class class_Client
             ' until the terminator arrives.
             empfangeEmail = True
             emailInhalt = ""
-            RaiseEvent anzFolge(New class_MeineArgs_base("--" + cmd.ToString))
+            RaiseEvent anzFolge(New class_MeineArgs_base("--" + cmd))
             showMessage("354 Start mail input; end with <CRLF>.<CRLF>.")
         ElseIf (aktion.Equals(".")) Then
             showMessage("250 Ok, queued as " + cmd.Length.ToString + ".")
@@ -351,7 +351,7 @@ Public Class class_Client
             showMessage("250 OK.")
 
         Else
-            showMessage("501 Syntax error in parameters or arguments2.|" + cmd.ToString + "|")
+            showMessage("501 Syntax error in parameters or arguments2.|" + cmd + "|")
         End If
     End Sub
 
@@ -359,7 +359,7 @@ Public Class class_Client
         Dim th As Thread
         Dim ip As IPEndPoint
 
-        ip = New IPEndPoint(IPAddress.Parse("127.0.0.1"), Integer.Parse(dataPort))
+        ip = New IPEndPoint(IPAddress.Parse("127.0.0.1"), dataPort)
         Try
             th = Thread.CurrentThread
             Dim Data As Byte() = System.Text.Encoding.Default.GetBytes(Msg)
@@ -377,7 +377,7 @@ Public Class class_Client
 
         Catch ex As Exception
             MsgBox("fehler " & ex.Message)
-            RaiseEvent anzFolge(New class_MeineArgs_base(ex.StackTrace.ToString))
+            RaiseEvent anzFolge(New class_MeineArgs_base(ex.StackTrace))
             dataSocket.Close()
         End Try
     End Sub

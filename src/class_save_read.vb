@@ -106,7 +106,7 @@ Public Class class_save_read
 
         Dim insg As String = zeitStempel & KlarPass
         ' Achtung: zur Übereinstimmung muss der stempel mit im string sein
-        If StringToHash(insg).ToString.ToLower = inputPassMD5 Then
+        If StringToHash(insg).ToLower = inputPassMD5 Then
             Return True
         Else
             Return False

@@ -96,7 +96,7 @@ Public Class class_sendEmail
                     End If
 
                 Catch ex As Exception
-                    MsgBox("f1 " & ex.Message & vbCrLf & ex.StackTrace.ToString)
+                    MsgBox("f1 " & ex.Message & vbCrLf & ex.StackTrace)
                 End Try
             End Using
         End If
@@ -152,7 +152,7 @@ Public Class class_sendEmail
             Form1.emailbetreff.Text = result(5)
             Form1.emailinhalt.Text = result(6)
         Catch ex As Exception
-            MsgBox("F c_email leseListe " & ex.StackTrace.ToString)
+            MsgBox("F c_email leseListe " & ex.StackTrace)
         End Try
     End Sub
 

@@ -235,7 +235,7 @@ Public Class class_zeitplanerArgs
 
         Catch ex As Exception
             ' Controls already assigned before the error keep their new values.
-            MsgBox("fehler1 " + ex.StackTrace.ToString)
+            MsgBox("fehler1 " + ex.StackTrace)
         End Try
 
 

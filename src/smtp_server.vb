@@ -125,7 +125,7 @@ Partial Public Class smtp_server
 
             Catch ex As Exception
 
-                MsgBox("f3 " & ex.StackTrace.ToString & vbCrLf & [text_base] & " " & [text_base].ToString.Length.ToString)
+                MsgBox("f3 " & ex.StackTrace & vbCrLf & [text_base] & " " & [text_base].Length.ToString)
             End Try
         End If
     End Sub
