@@ -359,7 +359,7 @@ Public Class class_Client
         Dim th As Thread
         Dim ip As IPEndPoint
 
-        ip = New IPEndPoint(IPAddress.Parse("127.0.0.1"), dataPort)
+        ip = New IPEndPoint(IPAddress.Loopback, dataPort)
         Try
             th = Thread.CurrentThread
             Dim Data As Byte() = System.Text.Encoding.Default.GetBytes(Msg)

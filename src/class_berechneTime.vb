@@ -44,7 +44,7 @@ Public Class class_berechneTime
             inhalt = ""
             For Each teil As String In rumpf.Split(New String() {"--" & grenze}, StringSplitOptions.None)
                 Dim teilKopf As String = ""
-                Dim teilRumpf As String = teile(teil.TrimStart(ChrW(13), ChrW(10)), teilKopf)
+                Dim teilRumpf As String = teile(teil.TrimStart(ControlChars.Cr, ControlChars.Lf), teilKopf)
                 Dim name As String = Regex.Match(teilKopf, "name=""?([^"";\r\n]+)", RegexOptions.IgnoreCase).Groups(1).Value
                 Dim art As String = kopfWert(teilKopf, "Content-Type").Split(";"c)(0).Trim
                 If name <> "" And kopfWert(teilKopf, "Content-Transfer-Encoding").ToLower = "base64" Then
