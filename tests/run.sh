@@ -17,4 +17,19 @@ timeout 900 xvfb-run -a mono "$runner" Tests.dll | tee "$XDG_CONFIG_HOME/out.txt
 rc=${PIPESTATUS[0]}
 sed -n 's/.*Total: \([0-9]*\), Errors: \([0-9]*\), Failed: \([0-9]*\), Skipped: \([0-9]*\).*/\1 \2 \3 \4/p' "$XDG_CONFIG_HOME/out.txt" |
   awk '{print "tests: " $1-$2-$3-$4 " passed, " $2+$3 " failed, " $4 " skipped"}'
+# A message box on one of the server's threads disables the test thread's windows from that thread, and
+# Mono's X11 driver can trip over it (seen in about one run of ten): a failed test runs once more, alone.
+failed=$(sed -n 's/^ *\(Tests\.[^ ]*\) \[FAIL\]$/\1/p' "$XDG_CONFIG_HOME/out.txt")
+if [ "$rc" -eq 1 ] && [ -n "$failed" ]; then
+  rc=0
+  for test in $failed; do
+    if timeout 300 xvfb-run -a mono "$runner" Tests.dll -method "$test" >"$XDG_CONFIG_HOME/again.txt"; then
+      echo "again: $test passed"
+    else
+      cat "$XDG_CONFIG_HOME/again.txt"
+      echo "again: $test failed"
+      rc=1
+    fi
+  done
+fi
 exit $rc
