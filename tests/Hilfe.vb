@@ -86,12 +86,7 @@ Module Hilfe
         While Not bedingung() And Now < bis
             ' Boxes of other threads; the timer answers those that block this thread.
             schliesseDialoge(Nothing, Nothing)
-            Try
-                Application.DoEvents()
-            Catch ex As Exception When ex.TargetSite?.DeclaringType?.FullName = "System.Drawing.GDIPlus"
-                ' Mono's X11 driver can paint a window that the X server no longer holds while another
-                ' thread makes its message box (seen after Beenden): GDI+ fails on it, the next pass goes on.
-            End Try
+            Application.DoEvents()
             Thread.Sleep(20)
         End While
         Return bedingung()
